@@ -1,0 +1,217 @@
+Imports SMS_ClassLibrary
+Imports NumericControl
+Imports System.Data.OleDb
+
+
+Public Class frmContacts
+    Dim m_XMLData As New SortedList
+    Dim m_ExcelData As New SortedList
+    Dim m_TablesList As List(Of ExcelTables)
+
+    Public Sub New()
+        InitializeComponent()
+        ' NextButton is created inside InitializeComponent, so its Click handler can only be
+        ' attached after that call.
+        AddHandler NextButton.Click, AddressOf NextButton_Click
+    End Sub
+
+    Public Class ExcelTables
+        Private _NoofColumns As Integer
+
+        Public Property SheetName As String
+        Public Property XMLData As String
+        Public Property ColumnCount As Integer
+            Get
+                Return _NoofColumns
+            End Get
+            Set(ByVal value As Integer)
+                _NoofColumns = value
+            End Set
+        End Property
+        Public Property TableData As DataTable
+    End Class
+    Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
+        If OpenFileDialog1.ShowDialog = DialogResult.Cancel Then
+            Exit Sub
+        End If
+        FilePathTextBox.Text = OpenFileDialog1.FileName
+    End Sub
+
+    Private Sub frmContacts_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    End Sub
+    Public Variables As ToolStripDropDownButton
+
+    Dim myTable As DataTable
+    Private Sub SheetComboBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SheetComboBox.SelectionChangeCommitted
+        ' SelectedValue must hold a DataTable. Any other object fails the implicit conversion, and
+        ' Nothing empties the grid.
+        myTable = SheetComboBox.SelectedValue
+        SheetDataGridView.DataSource = myTable
+
+    End Sub
+    Private Sub Items_Up(ByVal ListViewName As ListView)
+        Dim currentIndex As Integer, current As String
+        Dim nextitem As String
+
+        If ListViewName.SelectedItems.Count = 0 Then Exit Sub
+        currentIndex = ListViewName.SelectedItems.Item(0).Index
+        ' A negative index would make the Items lookups below throw, so it stops here.
+        If currentIndex < 0 Then Exit Sub
+        ' The top item has nothing above it to swap with.
+        If currentIndex = 0 Then Exit Sub
+        ' get the item above
+
+        current = ListViewName.Items(currentIndex - 1).Text
+        nextitem = ListViewName.Items(currentIndex).Text
+
+        ' Removing the upper item first keeps currentIndex on the selected item. With A,B,C and C
+        ' selected (index 2), the steps give A,C, then A,C,C, then A,C, then A,C,B.
+        ListViewName.Items.RemoveAt(currentIndex - 1)
+
+        ListViewName.Items.Insert(currentIndex - 1, New ListViewItem(nextitem))
+        ListViewName.Items.RemoveAt(currentIndex)
+
+        ListViewName.Items.Insert(currentIndex, New ListViewItem(current))
+        ListViewName.Items(currentIndex - 1).Selected = True
+        ListViewName.Focus()
+    End Sub
+    Private Sub Items_Down(ByVal ListViewName As ListView)
+        Dim currentIndex As Integer, current As String
+        Dim nextitem As String
+
+        If ListViewName.SelectedItems.Count = 0 Then Exit Sub
+        currentIndex = ListViewName.SelectedItems.Item(0).Index
+        If currentIndex < 0 Then Exit Sub
+        ' The last item has nothing below it to swap with.
+        If currentIndex = ListViewName.Items.Count - 1 Then Exit Sub
+        ' get the item below
+
+        current = ListViewName.Items(currentIndex + 1).Text
+        nextitem = ListViewName.Items(currentIndex).Text
+
+        ' With A,B,C and A selected (index 0), the steps give A,C, then A,A,C, then A,C, then
+        ' B,A,C, and index 1 (A) is reselected.
+        ListViewName.Items.RemoveAt(currentIndex + 1)
+
+        ListViewName.Items.Insert(currentIndex + 1, New ListViewItem(nextitem))
+        ListViewName.Items.RemoveAt(currentIndex)
+
+        ListViewName.Items.Insert(currentIndex, New ListViewItem(current))
+        ListViewName.Items(currentIndex + 1).Selected = True
+        ListViewName.Focus()
+    End Sub
+
+    Private Sub UpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpButton.Click
+        Items_Up(FieldsListView)
+
+    End Sub
+
+    Private Sub DownButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownButton.Click
+        Items_Down(FieldsListView)
+    End Sub
+
+    Private Sub BackButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackButton.Click
+        ' The panels are tested in this order, and the first visible one decides the step. Both
+        ' first-step panels return to the source choice.
+        If Step1Panel.Visible = True Then
+
+            StartPanel.Visible = True
+            Step1Panel.Visible = False
+            Step1AccessPanel.Visible = False
+            Step2Panel.Visible = False
+            Step2AccessPanel.Visible = False
+            Step3Panel.Visible = False
+            BackButton.Enabled = False
+            Exit Sub
+        End If
+
+        If Step1AccessPanel.Visible = True Then
+
+            StartPanel.Visible = True
+            Step1Panel.Visible = False
+            Step1AccessPanel.Visible = False
+            Step2Panel.Visible = False
+            Step2AccessPanel.Visible = False
+            Step3Panel.Visible = False
+            BackButton.Enabled = False
+            Exit Sub
+        End If
+
+        If Step2Panel.Visible = True Then
+            Step1Panel.Visible = True
+            Step1AccessPanel.Visible = False
+            Step2Panel.Visible = False
+            Step2AccessPanel.Visible = False
+            Step3Panel.Visible = False
+            BackButton.Enabled = True
+            Exit Sub
+        End If
+        If Step2AccessPanel.Visible = True Then
+            Step1Panel.Visible = False
+            Step1AccessPanel.Visible = True
+            Step2Panel.Visible = False
+            Step2AccessPanel.Visible = False
+            Step3Panel.Visible = False
+            BackButton.Enabled = True
+            Exit Sub
+        End If
+        ' Step 3 goes back to the Excel or Access second step, depending on the source chosen at
+        ' the start.
+        If Step3Panel.Visible = True Then
+            Step1Panel.Visible = False
+            Step1AccessPanel.Visible = False
+            If ExcelRadioButton.Checked = True Then
+                Step2Panel.Visible = True
+                Step2AccessPanel.Visible = False
+            Else
+                Step2Panel.Visible = False
+                Step2AccessPanel.Visible = True
+            End If
+            Step3Panel.Visible = False
+            BackButton.Enabled = True
+            ' This puts the Next caption back to its designer text.
+            NextButton.Text = "&Next >"
+            Exit Sub
+        End If
+
+    End Sub
+
+    Private Sub PhoneField_SelectionCommited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhoneFieldComboBox.SelectionChangeCommitted
+
+        ' Ticks every field whose text matches the chosen phone column, so that column is included
+        ' in the import.
+        If PhoneFieldComboBox.Text <> "" Then
+            For Each Item As ListViewItem In FieldsListView.Items
+                If Item.Text = PhoneFieldComboBox.Text Then
+                    Item.Checked = True
+                End If
+            Next
+        End If
+
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+        Me.Close()
+    End Sub
+
+    Private Sub BrowseAccessButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseAccessButton.Click
+        ' Cancel leaves the current path unchanged.
+        If OpenFileDialog1.ShowDialog = DialogResult.Cancel Then
+            Exit Sub
+        End If
+        FilePathAccessTextBox.Text = OpenFileDialog1.FileName
+    End Sub
+    Dim AccessConn As OleDbConnection
+    Dim FieldsTable As DataTable
+    Private Sub TablesComboBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TablesComboBox.SelectionChangeCommitted
+        ' The restrictions are catalog, schema and table name, and Nothing for the first two
+        ' matches any. AccessConn must already be open.
+        FieldsTable = AccessConn.GetOleDbSchemaTable(Data.OleDb.OleDbSchemaGuid.Columns, New Object() {vbNullString, vbNullString, TablesComboBox.Text})
+        ' With auto-generation off, only the designer's COLUMN_NAME column shows, bound to the
+        ' schema table's COLUMN_NAME field.
+        AccessFieldsDataGridView.AutoGenerateColumns = False
+        AccessFieldsDataGridView.DataSource = FieldsTable
+
+    End Sub
+End Class
