@@ -61,7 +61,7 @@ Public Class SerialKeyForm
     End Sub
 
     Private Sub SerialKeyForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim VolumeStr As String = GetVolumeSerial(Environment.GetFolderPath(Environment.SpecialFolder.System).Substring(0, 1))
+        Dim VolumeStr As String = GetVolumeSerial(Strings.Left(Environment.GetFolderPath(Environment.SpecialFolder.System), 1))
         Dim SystemKey As String = GetProductKeyByVolume(VolumeStr)
 
         If IO.File.Exists(Sys_path & "\sysmrni.ini") Then

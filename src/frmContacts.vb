@@ -214,4 +214,117 @@ Public Class frmContacts
         AccessFieldsDataGridView.DataSource = FieldsTable
 
     End Sub
+
+    Private Sub NextButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If StartPanel.Visible Then
+            StartPanel.Visible = False
+            Step1Panel.Visible = ExcelRadioButton.Checked
+            Step1AccessPanel.Visible = Not ExcelRadioButton.Checked
+            BackButton.Enabled = True
+        ElseIf Step1Panel.Visible Then
+            If Not IO.File.Exists(FilePathTextBox.Text) Then
+                MessageBox.Show("Choose the Excel XML file to import")
+                Exit Sub
+            End If
+            ReadWorkbook(FilePathTextBox.Text)
+            myTable = Nothing
+            SheetComboBox.DataSource = m_TablesList
+            SheetComboBox.DisplayMember = "SheetName"
+            SheetComboBox.ValueMember = "TableData"
+            SheetComboBox.SelectedIndex = -1
+            Step1Panel.Visible = False
+            Step2Panel.Visible = True
+        ElseIf Step1AccessPanel.Visible Then
+            AccessConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePathAccessTextBox.Text & ";Jet OLEDB:Database Password=" & PasswordTextBox.Text)
+            Try
+                AccessConn.Open()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+            FieldsTable = Nothing
+            TablesComboBox.DataSource = AccessConn.GetOleDbSchemaTable(Data.OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+            TablesComboBox.DisplayMember = "TABLE_NAME"
+            TablesComboBox.SelectedIndex = -1
+            Step1AccessPanel.Visible = False
+            Step2AccessPanel.Visible = True
+        ElseIf Step2Panel.Visible Then
+            If myTable Is Nothing Then
+                MessageBox.Show("Select a sheet")
+                Exit Sub
+            End If
+            ShowFields(From Column As DataColumn In myTable.Columns Select Column.ColumnName)
+        ElseIf Step2AccessPanel.Visible Then
+            If FieldsTable Is Nothing Then
+                MessageBox.Show("Select a table")
+                Exit Sub
+            End If
+            ShowFields(From Field As DataRow In FieldsTable.Rows Select CStr(Field("COLUMN_NAME")))
+        Else
+            If PhoneFieldComboBox.Text = "" OrElse FieldsListView.CheckedItems.Count = 0 Then
+                MessageBox.Show("Select the phone column and the columns to import")
+                Exit Sub
+            End If
+            Dim Columns As New List(Of String)
+            Variables.DropDownItems.Clear()
+            For Each Item As ListViewItem In FieldsListView.CheckedItems
+                Columns.Add(Item.Text)
+                Variables.DropDownItems.Add(Item.Text, My.Resources.applications4, AddressOf frmMainScreen.ToolStripVariables_Click)
+            Next
+            If ExcelRadioButton.Checked Then
+                frmMainScreen.ImportedData = myTable.DefaultView.ToTable(False, Columns.ToArray)
+            Else
+                Dim Data As New DataSet
+                Dim Adapter As New OleDbDataAdapter("SELECT [" & String.Join("], [", Columns) & "] FROM [" & TablesComboBox.Text & "]", AccessConn)
+                Adapter.Fill(Data)
+                AccessConn.Close()
+                frmMainScreen.ImportedData = Data.Tables(0)
+            End If
+            frmMainScreen.PhoneField = PhoneFieldComboBox.Text
+            Me.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the chosen sheet's or table's columns for step 3.
+    ''' </summary>
+    Private Sub ShowFields(ByVal Names As IEnumerable(Of String))
+        FieldsListView.Items.Clear()
+        PhoneFieldComboBox.Items.Clear()
+        For Each Name As String In Names
+            FieldsListView.Items.Add(Name)
+            PhoneFieldComboBox.Items.Add(Name)
+        Next
+        Step2Panel.Visible = False
+        Step2AccessPanel.Visible = False
+        Step3Panel.Visible = True
+        NextButton.Text = "&Finish"
+    End Sub
+
+    ''' <summary>
+    ''' Reads each worksheet of an Excel XML spreadsheet into a table whose first row names the
+    ''' columns; sheets without rows are left out.
+    ''' </summary>
+    Private Sub ReadWorkbook(ByVal FileName As String)
+        Dim Workbook As New Xml.XmlDocument
+        Workbook.XmlResolver = Nothing
+        Workbook.Load(FileName)
+        m_TablesList = New List(Of ExcelTables)
+        For Each Sheet As Xml.XmlElement In Workbook.GetElementsByTagName("Worksheet")
+            Dim Table As New DataTable(Sheet.Attributes(0).Value)
+            For Each Row As Xml.XmlNode In Sheet.GetElementsByTagName("Row")
+                Dim Cells() As String = (From Cell As Xml.XmlNode In Row.ChildNodes Select Cell.InnerText).ToArray
+                If Table.Columns.Count = 0 Then
+                    For Each Cell As String In Cells
+                        Table.Columns.Add(Cell, GetType(String))
+                    Next
+                Else
+                    Table.Rows.Add(Cells)
+                End If
+            Next
+            If Table.Columns.Count > 0 Then
+                m_TablesList.Add(New ExcelTables With {.SheetName = Table.TableName, .XMLData = Sheet.InnerXml, .ColumnCount = Table.Columns.Count, .TableData = Table})
+            End If
+        Next
+    End Sub
 End Class
