@@ -25,7 +25,7 @@ Public Class GroupsForm
     Private Sub GroupsForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If IO.File.Exists(Application.StartupPath + "\Groups.xml") Then
             myGroups = New DataSet
-            myGroups.ReadXml(Application.StartupPath + "\Groups.xml", XmlReadMode.ReadSchema)
+            myGroups.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath + "\Groups.xml")), XmlReadMode.ReadSchema)
         Else
             myGroups = New DataSet
             myGroups.Tables.Add("Groups")

@@ -28,7 +28,7 @@ Public Class ImportsSaveForm
         Dim newDataSet As New DataSet
         ' Reading with the schema keeps the column types from the last write.
         If IO.File.Exists(Application.StartupPath & "\Contacts.xml") Then
-            newDataSet.ReadXml(Application.StartupPath & "\Contacts.xml", System.Data.XmlReadMode.ReadSchema)
+            newDataSet.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath & "\Contacts.xml")), System.Data.XmlReadMode.ReadSchema)
         Else
             newDataSet.Tables.Add("Contacts")
             newDataSet.Tables("Contacts").Columns.Add("ContactName", GetType(String))

@@ -81,6 +81,35 @@ Namespace Global.SMS_ClassLibrary
             Return Reply & vbCrLf & "Timeout: the phone did not answer"
         End Function
 
+        ''' <summary>
+        ''' The SIM phone book, each entry as {name, number}, over the range that AT+CPBR=? gives.
+        ''' </summary>
+        Public Function ReadPhoneBook() As List(Of String())
+            Dim Book As New List(Of String())
+            Ask("AT+CPBS=""SM""" & vbCr)
+            Dim Range As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(Ask("AT+CPBR=?" & vbCr), "\+CPBR: \((\d+)-(\d+)\)")
+            If Not Range.Success Then Return Book
+            Dim Entries As String = Ask("AT+CPBR=" & Range.Groups(1).Value & "," & Range.Groups(2).Value & vbCr)
+            For Each Entry As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Entries, "\+CPBR: \d+,""([^""]*)"",\d+,""([^""]*)""")
+                Book.Add({Entry.Groups(2).Value, Entry.Groups(1).Value})
+            Next
+            Return Book
+        End Function
+
+        ''' <summary>
+        ''' The stored messages of one kind ("ALL", "REC UNREAD", ...) read in text mode, each as
+        ''' {index, status, number, date, text}.
+        ''' </summary>
+        Public Function ReadMessages(ByVal Kind As String) As List(Of String())
+            Dim Messages As New List(Of String())
+            Ask("AT+CMGF=1" & vbCr)
+            Dim List As String = Ask("AT+CMGL=""" & Kind & """" & vbCr)
+            For Each Stored As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(List, "\+CMGL: (\d+),""([^""]*)"",""([^""]*)"",[^,]*,""([^""]*)""\r\n(.*)\r\n")
+                Messages.Add({Stored.Groups(1).Value, Stored.Groups(2).Value, Stored.Groups(3).Value, Stored.Groups(4).Value, Stored.Groups(5).Value})
+            Next
+            Return Messages
+        End Function
+
         Public Sub Close()
             Port.Close()
         End Sub

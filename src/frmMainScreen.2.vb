@@ -157,7 +157,7 @@ Partial Public Class frmMainScreen
     Private Sub GetCommPortsData()
         CommPortsDS = New DataSet
         If File.Exists(Application.StartupPath & "\Ports.xml") Then
-            CommPortsDS.ReadXml(Application.StartupPath & "\Ports.xml", XmlReadMode.ReadSchema)
+            CommPortsDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath & "\Ports.xml")), XmlReadMode.ReadSchema)
         Else
             ' When no Ports.xml exists, an empty table with the same three columns is built so the
             ' bindings below still work.
@@ -189,7 +189,7 @@ Partial Public Class frmMainScreen
     Private Sub GetContactsData()
         ContactsDS = New DataSet
         If File.Exists(Application.StartupPath & "\Contacts.xml") Then
-            ContactsDS.ReadXml(Application.StartupPath & "\Contacts.xml", XmlReadMode.ReadSchema)
+            ContactsDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath & "\Contacts.xml")), XmlReadMode.ReadSchema)
         Else
             ContactsDS.Tables.Add("Contacts")
             ContactsDS.Tables("Contacts").Columns.Add("ContactName", GetType(String))
@@ -328,6 +328,7 @@ Partial Public Class frmMainScreen
             Dim frm As New frmNewColumnCreation
             frm.Variables = VariablesToolStripDropDownButton
             frm.ShowDialog()
+            PanelControlsAdd()
         Else
             ' This inserts the placeholder as "<name>", replacing any selection at the caret.
             Dim VariableText As String = "<" & sender.text & ">"
@@ -453,6 +454,8 @@ Partial Public Class frmMainScreen
 
         GetCommPortsData()
 
+        Me.Text = SMSTitle
+        CommPortComboBox.Items.AddRange(My.Computer.Ports.SerialPortNames.ToArray)
         StatusComboBox.SelectedIndex = 0
         VariablesToolStripDropDownButton.DropDownItems.Add("Name", My.Resources.applications4, AddressOf Me.ToolStripVariables_Click)
         VariablesToolStripDropDownButton.DropDownItems.Add("Phone No", My.Resources.applications4, AddressOf Me.ToolStripVariables_Click)
@@ -478,7 +481,7 @@ Partial Public Class frmMainScreen
         If IO.File.Exists(Application.StartupPath & "\Groups.xml") Then
             Dim GroupsDS As New DataSet
             Dim DRow As DataRow
-            GroupsDS.ReadXml(Application.StartupPath & "\Groups.xml", XmlReadMode.ReadSchema)
+            GroupsDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath & "\Groups.xml")), XmlReadMode.ReadSchema)
             ' Groups.xml must contain a "Groups" table with a GroupName column.
             For Each DRow In GroupsDS.Tables("Groups").Rows
                 GroupComboBox.Items.Add(DRow("GroupName"))
@@ -509,6 +512,7 @@ Partial Public Class frmMainScreen
         VariablesToolStripDropDownButton.DropDownItems.Add("Name", My.Resources.applications4, AddressOf Me.ToolStripVariables_Click)
         VariablesToolStripDropDownButton.DropDownItems.Add("Phone No", My.Resources.applications4, AddressOf Me.ToolStripVariables_Click)
         ImportsSaveToolStripButton.Visible = False
+        PanelControlsAdd()
     End Sub
 
     Private Sub ClearandFocus(Optional ByVal ItemFocus As Boolean = True)

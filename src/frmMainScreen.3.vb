@@ -24,7 +24,7 @@ Partial Public Class frmMainScreen
         ' The day file is written without a schema, so when it is read back its column types are
         ' inferred rather than taken from the definitions below.
         If System.IO.File.Exists(Finalfilename) Then
-            mySentSMSDS.ReadXml(Finalfilename)
+            mySentSMSDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Finalfilename)))
             SentSMSTable = mySentSMSDS.Tables(0)
         Else
             SentSMSTable.Columns.Add("Id", GetType(Integer))
@@ -234,7 +234,7 @@ Partial Public Class frmMainScreen
         ' leaves the field unchanged.
         Dim ContactsDS As New DataSet
         If System.IO.File.Exists(Application.StartupPath & "\Contacts.xml") Then
-            ContactsDS.ReadXml(Application.StartupPath & "\Contacts.xml", XmlReadMode.ReadSchema)
+            ContactsDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Application.StartupPath & "\Contacts.xml")), XmlReadMode.ReadSchema)
         Else
             ContactsDS.Tables.Add("Contacts")
             ContactsDS.Tables("Contacts").Columns.Add("ContactName", GetType(String))
@@ -307,7 +307,7 @@ Partial Public Class frmMainScreen
         SentListView.Items.Clear()
         Dim ShowSentList As New DataSet
         If System.IO.File.Exists(Finalfilename) Then
-            ShowSentList.ReadXml(Finalfilename)
+            ShowSentList.ReadXml(New IO.StringReader(IO.File.ReadAllText(Finalfilename)))
             ' Index 0 shows every status. Any other entry's text is used as the Status value, so
             ' it must match "Success" or "Fail" exactly.
             If StatusComboBox.SelectedIndex = 0 Then
@@ -397,5 +397,172 @@ Partial Public Class frmMainScreen
 
         Next
 
+    End Sub
+
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
+        Dim Contacts As IList = ContactsListView.CheckedItems
+        If ContactsComboBox.SelectedIndex = 1 Then Contacts = ContactsListView.Items
+        If RichTextBox1.Text = String.Empty OrElse Contacts.Count = 0 Then
+            MessageBox.Show("Write a message and choose the contacts to send it to")
+            Exit Sub
+        End If
+        ' Each "<variable>" takes the contact's cell tagged with that variable; the cell tagged
+        ' PhoneField gives the number.
+        For Each Contact As ListViewItem In Contacts
+            Dim Message As String = RichTextBox1.Text
+            Dim PhoneNo As String = ""
+            For i As Integer = 0 To Contact.SubItems.Count - 1
+                Dim Variable As Object = If(i = 0, Contact.Tag, Contact.SubItems(i).Tag)
+                If Variable Is Nothing Then Continue For
+                Message = Message.Replace("<" & Variable.ToString & ">", Contact.SubItems(i).Text)
+                If Variable.ToString = PhoneField Then PhoneNo = Contact.SubItems(i).Text
+            Next
+            Dim NewRow As DataRow = OutboxDataTable.Rows.Add(Nothing, PhoneNo, Message, Now.ToString, "", "Pending")
+            Dim NewItem As ListViewItem = OutBoxListView.Items.Add(NewRow("Id").ToString)
+            NewItem.SubItems.AddRange(New String() {PhoneNo, Message, NewRow("CreatedDate"), "", "Pending"})
+        Next
+    End Sub
+
+    Private Sub OutBoxListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutBoxListView.SelectedIndexChanged
+        If OutBoxListView.SelectedItems.Count > 0 Then
+            OutBoxMessageTextBox.Text = OutBoxListView.SelectedItems(0).SubItems(2).Text
+        End If
+    End Sub
+
+    Private Sub ClearOutBoxButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearOutBoxButton.Click
+        OutBoxListView.Items.Clear()
+        OutboxDataTable.Clear()
+    End Sub
+
+    Private Sub ContactsOKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactsOKButton.Click
+        Dim Boxes As List(Of TextBox) = ControlsPanel.Controls.OfType(Of TextBox).ToList
+        If Boxes.Exists(Function(Box) Box.Tag = "Phone No" AndAlso Box.Text = String.Empty) Then
+            MessageBox.Show("Phone No should be filled")
+            Exit Sub
+        End If
+        Dim Contact As ListViewItem
+        If _ContactsEdit AndAlso ContactsListView.SelectedItems.Count > 0 Then
+            Contact = ContactsListView.SelectedItems(0)
+        Else
+            Contact = ContactsListView.Items.Add("")
+            Contact.Checked = True
+        End If
+        For Each Column As ColumnHeader In ContactsListView.Columns
+            If Contact.SubItems.Count <= Column.Index Then Contact.SubItems.Add("")
+            Dim Box As TextBox = Boxes.Find(Function(b) b.Tag = Column.Text)
+            If Box IsNot Nothing Then
+                Contact.SubItems(Column.Index).Text = Box.Text
+                If Column.Index = 0 Then Contact.Tag = Column.Text Else Contact.SubItems(Column.Index).Tag = Column.Text
+            ElseIf Column.Text = "Group" Then
+                Contact.SubItems(Column.Index).Text = GroupComboBox.Text
+            End If
+        Next
+        _ContactsEdit = False
+        ClearandFocus()
+    End Sub
+
+    Private Sub ContactsCancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactsCancelButton.Click
+        _ContactsEdit = False
+        ClearandFocus()
+    End Sub
+
+    Private Sub ContactsListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContactsListView.DoubleClick
+        If Not ControlsPanel.Visible OrElse ContactsListView.SelectedItems.Count = 0 Then Exit Sub
+        Dim Contact As ListViewItem = ContactsListView.SelectedItems(0)
+        For Each Box As TextBox In ControlsPanel.Controls.OfType(Of TextBox)()
+            For Each Column As ColumnHeader In ContactsListView.Columns
+                If Column.Text = Box.Tag AndAlso Column.Index < Contact.SubItems.Count Then Box.Text = Contact.SubItems(Column.Index).Text
+            Next
+        Next
+        _ContactsEdit = True
+    End Sub
+
+    Private Sub AutoBroadcastingButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoBroadcastingButton.Click
+        Dim Broadcasting As New AutoBroadcastingForm
+        Broadcasting.myContactsListView = ContactsListView
+        Broadcasting.ShowDialog()
+    End Sub
+
+    Private Sub ImportsSaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportsSaveToolStripButton.Click, SaveImportContactsToolStripMenuItem.Click
+        Dim SaveForm As New ImportsSaveForm
+        SaveForm.myContactsListView = ContactsListView
+        SaveForm.ShowDialog()
+    End Sub
+
+    Private Sub CommPortsListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommPortsListView.SelectedIndexChanged
+        If CommPortsListView.SelectedItems.Count = 0 Then Exit Sub
+        Dim Phone As ListViewItem = CommPortsListView.SelectedItems(0)
+        MobileNoTextBox.Text = Phone.Text
+        CommPortComboBox.Text = Phone.SubItems(1).Text
+        MobileTypeComboBox.Text = Phone.SubItems(2).Text
+    End Sub
+
+    Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
+        Dim RowFilter() As DataRow = CommPortsDS.Tables("Ports").Select("MobileNo='" & MobileNoTextBox.Text.Replace("'", "''") & "'")
+        If RowFilter.Length = 0 Then
+            MessageBox.Show("Mobile No should be a saved phone")
+            Exit Sub
+        End If
+        CommPortsDS.Tables("Ports").Rows.Remove(RowFilter(0))
+        CommPortsDS.WriteXml(Application.StartupPath & "\Ports.xml", XmlWriteMode.WriteSchema)
+        GetCommPortsData()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the phone chosen in a list bound to the Ports table, or says why it can't.
+    ''' </summary>
+    Private Function OpenPhone(ByVal Phones As ComboBox) As SMSClass
+        Try
+            Return New SMSClass(Phones.SelectedValue, PhoneType.Other)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
+        End Try
+    End Function
+
+    Private Sub MobilePBComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles MobilePBComboBox.SelectionChangeCommitted
+        If MobilePBComboBox.SelectedIndex < 0 Then Exit Sub
+        Dim Phone As SMSClass = OpenPhone(MobilePBComboBox)
+        If Phone Is Nothing Then Exit Sub
+        ContactsListView.Items.Clear()
+        For Each Entry As String() In Phone.ReadPhoneBook
+            Dim mItem As ListViewItem = ContactsListView.Items.Add(Entry(0))
+            mItem.Tag = "Name"
+            mItem.SubItems.Add(Entry(1)).Tag = "Phone No"
+            mItem.SubItems.Add(GroupComboBox.Text)
+            mItem.Checked = True
+        Next
+        Phone.Close()
+        ToolStripButton11.Enabled = True
+    End Sub
+
+    Private Sub MobileMSComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles MobileMSComboBox.SelectionChangeCommitted, TypeComboBox.SelectionChangeCommitted
+        If MobileMSComboBox.SelectedIndex < 0 OrElse TypeComboBox.SelectedIndex < 0 Then Exit Sub
+        Dim Phone As SMSClass = OpenPhone(MobileMSComboBox)
+        If Phone Is Nothing Then Exit Sub
+        MessagesListView.Items.Clear()
+        For Each Stored As String() In Phone.ReadMessages(TypeComboBox.Text)
+            MessagesListView.Items.Add(New ListViewItem(Stored))
+        Next
+        Phone.Close()
+    End Sub
+
+    Private Sub MessagesListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MessagesListView.SelectedIndexChanged
+        If MessagesListView.SelectedItems.Count > 0 Then
+            MessageTextBox.Text = MessagesListView.SelectedItems(0).SubItems(4).Text
+        End If
+    End Sub
+
+    Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        MessagesDS = New DataSet
+        MessagesDS.Tables.Add("Messages")
+        For Each ColumnName As String In New String() {"Index", "Status", "Number", "Date", "Message"}
+            MessagesDS.Tables("Messages").Columns.Add(ColumnName, GetType(String))
+        Next
+        For Each Stored As ListViewItem In MessagesListView.Items
+            MessagesDS.Tables("Messages").Rows.Add((From Cell As ListViewItem.ListViewSubItem In Stored.SubItems Select Cell.Text).ToArray)
+        Next
+        MessagesDS.WriteXml(Application.StartupPath & "\Messages.xml", XmlWriteMode.WriteSchema)
+        MessageBox.Show("Data saved")
     End Sub
 End Class

@@ -71,7 +71,7 @@ Namespace SMS.Encoder
                 PDU.Append(UserData.Count.ToString("X2"))
             Else
                 ' The septets start at the first septet boundary after the header.
-                Dim Bits As Integer = (HeaderLength * 8 + 6) \ 7 * 7
+                Dim Bits As Integer = ((HeaderLength * 8 + 6) \ 7) * 7
                 Dim Values As New List(Of Byte)
                 For Each c As Char In Text
                     Values.AddRange(Septets(c))
