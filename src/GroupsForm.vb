@@ -54,7 +54,7 @@ Public Class GroupsForm
 
     Private Sub GroupsDataGridView_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GroupsDataGridView.CellEnter
         If Not IsDBNull(GroupsDataGridView.CurrentRow.Cells(0)) Then
-            NameTextBox.Text = GroupsDataGridView.CurrentRow.Cells(0).Value.ToString
+            NameTextBox.Text = Convert.ToString(GroupsDataGridView.CurrentRow.Cells(0).Value)
         End If
     End Sub
 End Class

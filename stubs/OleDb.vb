@@ -20,11 +20,12 @@ Public Class OleDbConnection
 
     ''' <summary>
     ''' The tables (TABLE_NAME, TABLE_TYPE) or, for OleDbSchemaGuid.Columns, the columns
-    ''' (COLUMN_NAME) of the table named by the third restriction.
+    ''' (COLUMN_NAME) of the table named by the third restriction. Mono's OleDbSchemaGuid values
+    ''' are all empty, so that restriction tells the two requests apart.
     ''' </summary>
     Public Function GetOleDbSchemaTable(ByVal Schema As Guid, ByVal Restrictions() As Object) As DataTable
         Dim Command As New Mono.Data.Sqlite.SqliteCommand("SELECT name AS TABLE_NAME, 'TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite_%'", Connection)
-        If Schema = Data.OleDb.OleDbSchemaGuid.Columns Then
+        If Restrictions(2) IsNot Nothing Then
             Command.CommandText = "SELECT name AS COLUMN_NAME FROM pragma_table_info(@Table)"
             Command.Parameters.AddWithValue("@Table", Restrictions(2))
         End If

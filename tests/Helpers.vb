@@ -6,6 +6,8 @@
 ''' </summary>
 Public Module UI
     Private Host As Form
+    Private ReadOnly Handled As New HashSet(Of Form)
+    Private ReadOnly Listening As New Stack(Of List(Of String))
 
     ''' <summary>
     ''' Runs Action on the UI thread; an assertion that fails there fails the test.
@@ -37,31 +39,44 @@ Public Module UI
     End Sub
 
     ''' <summary>
-    ''' Runs Action and returns the texts of the message boxes it shows, each answered Yes (or
-    ''' OK); each other dialog it opens is handed to the next of Drivers, which closes it.
+    ''' Runs Action and returns the texts of the message boxes it shows (where no inner call takes
+    ''' them), each answered Yes (or OK); each other dialog it opens is handed to the next of Drivers, which closes it.
     ''' </summary>
     Public Function Dialogs(ByVal Action As Action, ByVal ParamArray Drivers() As Action(Of Form)) As List(Of String)
         Dim Messages As New List(Of String)
-        Dim Handled As New HashSet(Of Form)
         Dim Waiting As New Queue(Of Action(Of Form))(Drivers)
+        Dim Failure As Exception = Nothing
         Dim Ticker As New Timer With {.Interval = 50}
         AddHandler Ticker.Tick, Sub()
                                     For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
-                                        If Not Open.Modal OrElse Not Open.Visible OrElse Not Handled.Add(Open) Then Continue For
-                                        If Open.GetType.Name = "MessageBoxForm" Then
-                                            Messages.Add(Open.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open))
+                                        Dim Box As Boolean = Open.GetType.Name = "MessageBoxForm"
+                                        If Not Open.Modal OrElse Not Open.Visible OrElse (Not Box AndAlso Waiting.Count = 0) OrElse Not Handled.Add(Open) Then Continue For
+                                        If Box Then
+                                            Listening.Peek.Add(Open.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open))
                                             Open.DialogResult = DialogResult.Yes
                                         Else
-                                            Waiting.Dequeue()(Open)
+                                            ' Run outside the tick, so that this timer still answers the boxes that the driver's clicks open.
+                                            Dim Driver As Action(Of Form) = Waiting.Dequeue()
+                                            Open.BeginInvoke(Sub()
+                                                                 Try
+                                                                     Driver(Open)
+                                                                 Catch ex As Exception
+                                                                     Failure = ex
+                                                                     Open.Close()
+                                                                 End Try
+                                                             End Sub)
                                         End If
                                     Next
                                 End Sub
         Ticker.Start()
+        Listening.Push(Messages)
         Try
             Action()
         Finally
+            Listening.Pop()
             Ticker.Dispose()
         End Try
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
         Return Messages
     End Function
 
@@ -112,6 +127,14 @@ Public Module UI
     ''' <summary>
     ''' A new contact list with the given rows of name and phone number, typed in as a user does.
     ''' </summary>
+    Public Sub ForgetPhones()
+        Main.ListView1.Items(2).Selected = True
+        Do While Main.CommPortsListView.Items.Count > 0
+            Main.MobileNoTextBox.Text = Main.CommPortsListView.Items(0).Text
+            Main.DeleteButton.PerformClick()
+        Loop
+    End Sub
+
     Public Sub TypeContacts(ByVal Group As String, ByVal ParamArray Rows()() As String)
         Main.ToolStripButton9.PerformClick()
         Main.GroupComboBox.Text = Group

@@ -88,8 +88,6 @@ Public Class SendingTests
     End Sub
 
     Private Shared Sub SendNow(ByVal Phone As Phone)
-        Forget("Ports.xml")
-        Main.ListView1.Items(2).Selected = True
         Phone.Register("9000000001", "GSM")
         Main.ListView1.Items(3).Selected = True
         Main.MobileComboBox.SelectedIndex = Main.MobileComboBox.Items.Count - 1
@@ -103,7 +101,8 @@ Public Class SendingTests
         Using Phone As New Phone
             UI.Run(Sub()
                        FillOutbox("Hi <Name>")
-                       Main.MobileComboBox.SelectedIndex = -1
+                       ForgetPhones()
+                       Main.ListView1.Items(3).Selected = True
                        Assert.Equal({"Mobile should be selected"}, Dialogs(AddressOf Main.SendNowToolStripButton.PerformClick))
                        SendNow(Phone)
                        Assert.All(Main.OutBoxListView.Items.Cast(Of ListViewItem), Sub(Item) Assert.Equal("Success", Item.SubItems(5).Text))
@@ -133,6 +132,7 @@ Public Class SendingTests
         Using Phone As New Phone(True)
             UI.Run(Sub()
                        FillOutbox("Hi <Name>")
+                       ForgetPhones()
                        SendNow(Phone)
                        Assert.All(Main.OutBoxListView.Items.Cast(Of ListViewItem), Sub(Item) Assert.Equal("+CMS ERROR: 331", Item.SubItems(4).Text))
                        Assert.Equal("Sent Completed", Main.ToolStripStatusLabel1.Text)
