@@ -292,7 +292,7 @@ Partial Class frmMainScreen
         Me.MessageLabel.Name = "MessageLabel"
         Me.MessageLabel.Size = New System.Drawing.Size(440, 13)
         Me.MessageLabel.TabIndex = 6
-        Me.MessageLabel.Text = "Put a contacts value into the message from the Variables menu."
+        Me.MessageLabel.Text = "Put a contact's value into the message from the Variables menu."
         '
         'MessagePanel
         '
