@@ -56,7 +56,14 @@ Public Class ActivationTests
     <Fact>
     Public Sub InternetShowsTheServersRefusal()
         Dim Server As Process = Process.Start("mono", Path.Combine(Path.GetDirectoryName(GetType(Phone).Assembly.Location), "Devices.exe") & " activation 8089")
-        Threading.Thread.Sleep(1500)
+        For Attempt As Integer = 1 To 100
+            Try
+                Call New Net.Sockets.TcpClient("127.0.0.1", 8089).Close()
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
         Try
             UI.Run(Sub()
                        Dim Form As SerialKeyForm = Activation("CD1", "Title")
