@@ -25,6 +25,17 @@ Public Class MainScreenTests
                    Main.ToolStripButton5.PerformClick()
                    Main.ToolStripButton4.PerformClick()
                    Assert.Equal("", Box.Text)
+                   Main.ToolStripButton6.PerformClick()
+                   Assert.Equal("Hello World Now", Box.Text.TrimEnd(ChrW(10)))
+                   Main.ToolStripButton7.PerformClick()
+                   Assert.Equal("", Box.Text)
+                   Box.Text = "Hi"
+                   Box.Select(0, 2)
+                   Main.ToolStripButton2.PerformClick()
+                   Box.Select(2, 0)
+                   Main.ToolStripButton3.PerformClick()
+                   Assert.Equal("HiHi", Box.Text.TrimEnd(ChrW(10)))
+                   Box.Text = ""
                    Main.RupeeToolStripMenuItem.PerformClick()
                    Main.DollerToolStripMenuItem.PerformClick()
                    Assert.Equal("Rs.$", Box.Text)
