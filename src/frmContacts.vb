@@ -226,7 +226,12 @@ Public Class frmContacts
                 MessageBox.Show("Choose the Excel XML file to import")
                 Exit Sub
             End If
-            ReadWorkbook(FilePathTextBox.Text)
+            Try
+                ReadWorkbook(FilePathTextBox.Text)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
             myTable = Nothing
             SheetComboBox.DataSource = m_TablesList
             SheetComboBox.DisplayMember = "SheetName"

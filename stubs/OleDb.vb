@@ -7,7 +7,7 @@ Public Class OleDbConnection
 
     Public Sub New(ByVal ConnectionString As String)
         Dim Settings As New Data.Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
-        Connection = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & CStr(Settings("Data Source")) & ";FailIfMissing=True")
+        Connection = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & CStr(If(Settings.ContainsKey("Data Source"), Settings("Data Source"), "")) & ";FailIfMissing=True")
     End Sub
 
     Public Sub Open()

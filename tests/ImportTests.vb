@@ -81,6 +81,29 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub AWrongFileShowsItsFailureAndKeepsTheStep()
+        Dim FileName As String = Path.GetTempFileName
+        File.WriteAllText(FileName, "Name,Mobile")
+        UI.Run(Sub()
+                   Import(Sub(Wizard)
+                              Wizard.AccessRadioButton.Checked = True
+                              Wizard.NextButton.PerformClick()
+                              Assert.Single(Dialogs(AddressOf Wizard.NextButton.PerformClick))
+                              Assert.True(Wizard.Step1AccessPanel.Visible)
+                              Wizard.BackButton.PerformClick()
+                              Wizard.ExcelRadioButton.Checked = True
+                              Wizard.NextButton.PerformClick()
+                              Wizard.FilePathTextBox.Text = FileName
+                              Assert.Single(Dialogs(AddressOf Wizard.NextButton.PerformClick))
+                              Assert.True(Wizard.Step1Panel.Visible)
+                              Wizard.FilePathTextBox.Text = Workbook()
+                              Wizard.NextButton.PerformClick()
+                              Assert.True(Wizard.Step2Panel.Visible)
+                          End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BackLeavesEveryStepAndFinishNeedsAPhoneColumn()
         Dim FileName As String = Workbook()
         UI.Run(Sub()
