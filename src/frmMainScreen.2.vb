@@ -328,6 +328,7 @@ Partial Public Class frmMainScreen
             Dim frm As New frmNewColumnCreation
             frm.Variables = VariablesToolStripDropDownButton
             frm.ShowDialog()
+            frm.Dispose()
             PanelControlsAdd()
         Else
             ' This inserts the placeholder as "<name>", replacing any selection at the caret.
