@@ -28,16 +28,21 @@ Public Class AutoBroadcastingForm
             ' The head is every digit but the last five, the tail the last five. For example,
             ' 9876512345 with step 10 gives 9876512345, 9876512355.
             Dim startingMobileNoHead As Integer = StartingMobileNoTextBox.Text.Remove(StartingMobileNoTextBox.TextLength - 5, 5)
+            ' The head keeps its own width, so a leading zero stays: 0987612345 gives 09876.
+            Dim headFormat As New String("0"c, StartingMobileNoTextBox.TextLength - 5)
             Dim startingMobileNoTail As Integer = CType(Microsoft.VisualBasic.Right(StartingMobileNoTextBox.Text, 5), Integer)
             Dim incrementNo As Integer = Convert.ToInt32(IncrementNoTextBox.Text)
             Dim totalNos As Integer = Convert.ToInt32(TotalNosTextBox.Text)
             For ctr As Integer = 1 To totalNos
                 Dim newListViewItem As ListViewItem = myContactsListView.Items.Add("-")
                 ' The 00000 format restores the tail's leading zeros, so 45 becomes 00045.
-                Dim newSubItem As ListViewItem.ListViewSubItem = newListViewItem.SubItems.Add(startingMobileNoHead & startingMobileNoTail.ToString("00000"))
+                Dim newSubItem As ListViewItem.ListViewSubItem = newListViewItem.SubItems.Add(startingMobileNoHead.ToString(headFormat) & startingMobileNoTail.ToString("00000"))
                 newSubItem.Tag = "Phone No"
                 newListViewItem.SubItems.Add("")
                 startingMobileNoTail += incrementNo
+                ' A tail past 99999 carries into the head: 9876599990 with step 10 gives 9876600000.
+                startingMobileNoHead += startingMobileNoTail \ 100000
+                startingMobileNoTail = startingMobileNoTail Mod 100000
             Next
             Me.Close()
         Catch ex As Exception

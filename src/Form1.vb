@@ -33,22 +33,28 @@ Public Class Form1
 
                     ToolStripProgressBar1.Maximum = ListView1.CheckedItems.Count
                     ToolStripProgressBar1.Value = 0
-                    For Each item As ListViewItem In ListView1.CheckedItems
-                        m_PhoneNo = item.Text
-                        m_Message = item.SubItems(1).Text
-                        SendSMS()
-                        System.Threading.Thread.Sleep(2000)
-                        ToolStripProgressBar1.Value += 1
-                        ToolStripStatusLabel2.Text = "No of SMS Sent: " & ToolStripProgressBar1.Value
-                        ' The loop runs on the UI thread, and DoEvents lets the form repaint
-                        ' between messages.
-                        Application.DoEvents()
+                    ' A failed write or read, or the modem's error, stops the send and still
+                    ' closes the port.
+                    Try
+                        For Each item As ListViewItem In ListView1.CheckedItems
+                            m_PhoneNo = item.Text
+                            m_Message = item.SubItems(1).Text
+                            SendSMS()
+                            System.Threading.Thread.Sleep(2000)
+                            ToolStripProgressBar1.Value += 1
+                            ToolStripStatusLabel2.Text = "No of SMS Sent: " & ToolStripProgressBar1.Value
+                            ' The loop runs on the UI thread, and DoEvents lets the form repaint
+                            ' between messages.
+                            Application.DoEvents()
 
-                    Next
-
-                    Me.Cursor = Cursors.Default
-                    SerialPort1.Close()
-                    ToolStripStatusLabel1.Text = "Send Completed"
+                        Next
+                        ToolStripStatusLabel1.Text = "Send Completed"
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Finally
+                        Me.Cursor = Cursors.Default
+                        SerialPort1.Close()
+                    End Try
                 End If
 
             End If
@@ -59,39 +65,42 @@ Public Class Form1
     Private Sub SendSMS()
         ' The numbers in the list carry no country code, so "+91" is added here.
         PDUCodes = GetPDU("+91" + m_PhoneNo, ENUM_TP_DCS.DefaultAlphabet, False, m_Message)
-        ' AT+CMGS takes the PDU length in octets without the SMSC part. The first octet gives the
-        ' SMSC part's length, so its hex digits and the two digits of that octet are removed. For
-        ' example, 40 hex digits starting "00" give (40 - 0 - 2) / 2 = 19.
-        m_PDULength = ((PDUCodes(0).Length - Val("&H" & Mid(PDUCodes(0), 1, 2)) * 2 - 2) / 2)
+        ' A long message has one PDU per part, and each part is sent in turn.
+        For Part As Integer = 0 To PDUCodes.Length - 1
+            ' AT+CMGS takes the PDU length in octets without the SMSC part. The first octet gives the
+            ' SMSC part's length, so its hex digits and the two digits of that octet are removed. For
+            ' example, 40 hex digits starting "00" give (40 - 0 - 2) / 2 = 19.
+            m_PDULength = ((PDUCodes(Part).Length - Val("&H" & Mid(PDUCodes(Part), 1, 2)) * 2 - 2) / 2)
 
-        SerialPort1.WriteLine("ATE0" & vbCrLf)
-        SerialPort1.WriteLine("ATE0" & vbCrLf)
-        SerialPort1.WriteLine("AT+CMEE=1" & vbCrLf)
-        SerialPort1.WriteLine("AT+CMGF=?" & vbCrLf)
-        SerialPort1.WriteLine("AT+CMGF=0" & vbCrLf)
-        System.Threading.Thread.Sleep(1000)
-        SerialPort1.WriteLine("AT+CMGS=" & m_PDULength & vbCrLf)
+            SerialPort1.WriteLine("ATE0" & vbCrLf)
+            SerialPort1.WriteLine("ATE0" & vbCrLf)
+            SerialPort1.WriteLine("AT+CMEE=1" & vbCrLf)
+            SerialPort1.WriteLine("AT+CMGF=?" & vbCrLf)
+            SerialPort1.WriteLine("AT+CMGF=0" & vbCrLf)
+            System.Threading.Thread.Sleep(1000)
+            SerialPort1.WriteLine("AT+CMGS=" & m_PDULength & vbCrLf)
 
-        ' Waits for the modem's ">" prompt before the PDU is written.
-        While Not StartLoop()
-            Application.DoEvents()
-        End While
-        ' This must be reset before the next StartLoop. While it stays True, StartLoop returns
-        ' False at once and the wait loop never ends.
-        _ContSMS = False
-        ' Ctrl-Z (26) ends the PDU and tells the modem to send it.
-        PDUCodes(0) = PDUCodes(0) & Chr(26)
-        SerialPort1.WriteLine(PDUCodes(0))
+            ' Waits for the modem's ">" prompt before the PDU is written.
+            While Not StartLoop()
+                Application.DoEvents()
+            End While
+            ' This must be reset before the next StartLoop. While it stays True, StartLoop returns
+            ' False at once and the wait loop never ends.
+            _ContSMS = False
+            ' Ctrl-Z (26) ends the PDU and tells the modem to send it.
+            PDUCodes(Part) = PDUCodes(Part) & Chr(26)
+            SerialPort1.WriteLine(PDUCodes(Part))
 
-        ' Waits for the "+CMGS:" reply that confirms the message was accepted.
-        While Not StartLoop()
-            Application.DoEvents()
-        End While
-
-
+            ' Waits for the "+CMGS:" reply that confirms the message was accepted.
+            While Not StartLoop()
+                Application.DoEvents()
+            End While
 
 
-        _ContSMS = False
+
+
+            _ContSMS = False
+        Next
         ToolStripStatusLabel1.Text = m_PhoneNo
         Application.DoEvents()
     End Sub
@@ -101,13 +110,13 @@ Public Class Form1
         Dim ReadBuffer(SerialPort1.ReadBufferSize) As Byte
 
 
-        ' StartLoop returns only after ">" or "+CMGS:" has been read, and it has no other exit.
-        ' The text it checks builds up only within one call.
+        ' StartLoop returns only after ">" or "+CMGS:" has been read, and throws on an error
+        ' reply. The text it checks builds up only within one call, from the bytes each read gives.
         While Not _ContSMS
             While SerialPort1.BytesToRead
 
-                SerialPort1.Read(ReadBuffer, 0, SerialPort1.ReadBufferSize)
-                Message &= Encoding.ASCII.GetString(ReadBuffer)
+                Dim Count As Integer = SerialPort1.Read(ReadBuffer, 0, SerialPort1.ReadBufferSize)
+                Message &= Encoding.ASCII.GetString(ReadBuffer, 0, Count)
                 If Message.Contains(">") Then
                     _ContSMS = True
                     Return True
@@ -116,6 +125,8 @@ Public Class Form1
                     Message = String.Empty
                     ReDim ReadBuffer(SerialPort1.ReadBufferSize)
                     Return True
+                ElseIf Message.Contains("ERROR") Then
+                    Throw New IO.IOException(Message.Trim)
                 End If
             End While
         End While
@@ -209,7 +220,7 @@ Public Class Form1
             PictureBox1.Image = My.Resources.off_line
         Else
             PictureBox1.Image.Dispose()
-
+            PictureBox1.Image = Nothing
         End If
     End Sub
 End Class

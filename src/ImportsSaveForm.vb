@@ -61,10 +61,10 @@ Public Class ImportsSaveForm
             Next
 
             ' Group plus phone number is the match key, so the same number can sit in several
-            ' groups; only the first match is updated. Doubled single quotes keep names like
-            ' O'Brien valid in the filter.
+            ' groups; only the first match is updated. An empty number matches nothing, so a contact
+            ' without one is added. Doubled single quotes keep names like O'Brien valid in the filter.
             Dim selectedRows As DataRow() = newDataSet.Tables("Contacts").Select("GroupName='" & GroupComboBox.Text.Replace("'", "''") & "' and PhoneNo='" & phoneNo.Replace("'", "''") & "'")
-            If selectedRows.Length > 0 Then
+            If selectedRows.Length > 0 AndAlso phoneNo <> "" Then
                 selectedRows(0).Item("ContactName") = name
                 selectedRows(0).Item("PhoneNo") = phoneNo
                 selectedRows(0).Item("GroupName") = GroupComboBox.Text

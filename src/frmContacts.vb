@@ -50,8 +50,8 @@ Public Class frmContacts
 
     End Sub
     Private Sub Items_Up(ByVal ListViewName As ListView)
-        Dim currentIndex As Integer, current As String
-        Dim nextitem As String
+        Dim currentIndex As Integer, current As ListViewItem
+        Dim nextitem As ListViewItem
 
         If ListViewName.SelectedItems.Count = 0 Then Exit Sub
         currentIndex = ListViewName.SelectedItems.Item(0).Index
@@ -61,23 +61,24 @@ Public Class frmContacts
         If currentIndex = 0 Then Exit Sub
         ' get the item above
 
-        current = ListViewName.Items(currentIndex - 1).Text
-        nextitem = ListViewName.Items(currentIndex).Text
+        current = ListViewName.Items(currentIndex - 1)
+        nextitem = ListViewName.Items(currentIndex)
 
         ' Removing the upper item first keeps currentIndex on the selected item. With A,B,C and C
-        ' selected (index 2), the steps give A,C, then A,C,C, then A,C, then A,C,B.
+        ' selected (index 2), the steps give A,C, then A,C,C, then A,C, then A,C,B. Clones keep each
+        ' item's check mark and subitems.
         ListViewName.Items.RemoveAt(currentIndex - 1)
 
-        ListViewName.Items.Insert(currentIndex - 1, New ListViewItem(nextitem))
+        ListViewName.Items.Insert(currentIndex - 1, nextitem.Clone())
         ListViewName.Items.RemoveAt(currentIndex)
 
-        ListViewName.Items.Insert(currentIndex, New ListViewItem(current))
+        ListViewName.Items.Insert(currentIndex, current.Clone())
         ListViewName.Items(currentIndex - 1).Selected = True
         ListViewName.Focus()
     End Sub
     Private Sub Items_Down(ByVal ListViewName As ListView)
-        Dim currentIndex As Integer, current As String
-        Dim nextitem As String
+        Dim currentIndex As Integer, current As ListViewItem
+        Dim nextitem As ListViewItem
 
         If ListViewName.SelectedItems.Count = 0 Then Exit Sub
         currentIndex = ListViewName.SelectedItems.Item(0).Index
@@ -86,17 +87,17 @@ Public Class frmContacts
         If currentIndex = ListViewName.Items.Count - 1 Then Exit Sub
         ' get the item below
 
-        current = ListViewName.Items(currentIndex + 1).Text
-        nextitem = ListViewName.Items(currentIndex).Text
+        current = ListViewName.Items(currentIndex + 1)
+        nextitem = ListViewName.Items(currentIndex)
 
         ' With A,B,C and A selected (index 0), the steps give A,C, then A,A,C, then A,C, then
         ' B,A,C, and index 1 (A) is reselected.
         ListViewName.Items.RemoveAt(currentIndex + 1)
 
-        ListViewName.Items.Insert(currentIndex + 1, New ListViewItem(nextitem))
+        ListViewName.Items.Insert(currentIndex + 1, nextitem.Clone())
         ListViewName.Items.RemoveAt(currentIndex)
 
-        ListViewName.Items.Insert(currentIndex, New ListViewItem(current))
+        ListViewName.Items.Insert(currentIndex, current.Clone())
         ListViewName.Items(currentIndex + 1).Selected = True
         ListViewName.Focus()
     End Sub
@@ -318,13 +319,23 @@ Public Class frmContacts
         For Each Sheet As Xml.XmlElement In Workbook.GetElementsByTagName("Worksheet")
             Dim Table As New DataTable(Sheet.Attributes(0).Value)
             For Each Row As Xml.XmlNode In Sheet.GetElementsByTagName("Row")
-                Dim Cells() As String = (From Cell As Xml.XmlNode In Row.ChildNodes Select Cell.InnerText).ToArray
+                ' ss:Index gives a cell's column, from 1, where empty cells before it were left out.
+                Dim Cells As New List(Of String)
+                For Each Cell As Xml.XmlElement In Row.ChildNodes
+                    Dim Index As String = Cell.GetAttribute("Index", "urn:schemas-microsoft-com:office:spreadsheet")
+                    Do While Index <> "" AndAlso Cells.Count < CInt(Index) - 1
+                        Cells.Add("")
+                    Loop
+                    Cells.Add(Cell.InnerText)
+                Next
                 If Table.Columns.Count = 0 Then
                     For Each Cell As String In Cells
-                        Table.Columns.Add(Cell, GetType(String))
+                        ' A repeated header gets its column's number, as Name3.
+                        Table.Columns.Add(If(Table.Columns.Contains(Cell), Cell & Table.Columns.Count + 1, Cell), GetType(String))
                     Next
                 Else
-                    Table.Rows.Add(Cells)
+                    ' Cells past the last header have no column and are left out.
+                    Table.Rows.Add(Cells.Take(Table.Columns.Count).ToArray)
                 End If
             Next
             If Table.Columns.Count > 0 Then

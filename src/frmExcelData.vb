@@ -34,8 +34,7 @@ Public Class frmExcelData
 
       Dim objDatTable As DataTable
       Dim objTableRow As DataRow
-      ' Int16 limits a sheet to 32,767 rows before the counter overflows.
-      Dim iRow As Int16
+      Dim iRow As Integer
 
       m_ExcelData.Clear()
 
@@ -54,11 +53,12 @@ Public Class frmExcelData
         iRow = 0
 
         For Each objRow As Xml.XmlNode In Worksheets
-          ' Row 0 supplies the column names; a repeated header text makes Columns.Add throw.
+          ' Row 0 supplies the column names; a repeated header text gets its column's number, as
+          ' Name3.
           If iRow = 0 Then
 
             For Each ColumnNode As Xml.XmlNode In objRow.ChildNodes
-              objDatTable.Columns.Add(ColumnNode.InnerText, GetType(String))
+              objDatTable.Columns.Add(If(objDatTable.Columns.Contains(ColumnNode.InnerText), ColumnNode.InnerText & objDatTable.Columns.Count + 1, ColumnNode.InnerText), GetType(String))
             Next
 
           Else
@@ -66,8 +66,10 @@ Public Class frmExcelData
             iColNum = 0
             objTableRow = objDatTable.NewRow
             For Each ColumnNode As Xml.XmlNode In objRow.ChildNodes
-              ' Cells are placed by position, so a row with more cells than headers throws.
-              objTableRow(iColNum) = ColumnNode.InnerText
+              ' Cells are placed by position, or by ss:Index (from 1) where empty cells before them
+              ' were left out; cells past the last header have no column and are left out.
+              If ColumnNode.Attributes("Index", "urn:schemas-microsoft-com:office:spreadsheet") IsNot Nothing Then iColNum = ColumnNode.Attributes("Index", "urn:schemas-microsoft-com:office:spreadsheet").Value - 1
+              If iColNum < objDatTable.Columns.Count Then objTableRow(iColNum) = ColumnNode.InnerText
               iColNum += 1
             Next
             objDatTable.Rows.Add(objTableRow)
@@ -95,9 +97,10 @@ Public Class frmExcelData
       ExcelSheetsComboBox.ValueMember = "TableData"
 
       If ExcelSheetsComboBox.Items.Count > 0 Then
-        ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so the grid and
-        ' column list stay empty until the user picks a sheet.
+        ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so the handler is
+        ' called here to fill the grid and column list.
         ExcelSheetsComboBox.SelectedIndex = 0
+        ExcelSheetsComboBox_SelectionChangeCommitted(ExcelSheetsComboBox, EventArgs.Empty)
       End If
     End If
 

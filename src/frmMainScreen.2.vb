@@ -98,9 +98,9 @@ Partial Public Class frmMainScreen
         ' time limit of its own.
         Do Until _ContSMS
             Do Until SerialPort1.BytesToRead = 0
-                SerialPort1.Read(Data, 0, SerialPort1.ReadBufferSize)
+                Dim Count As Integer = SerialPort1.Read(Data, 0, SerialPort1.ReadBufferSize)
 
-                Response = Response & System.Text.Encoding.ASCII.GetString(Data)
+                Response = Response & System.Text.Encoding.ASCII.GetString(Data, 0, Count)
                 ' A ">" reply is the modem's prompt for the message body, and "+CMGS:" confirms a
                 ' send. Either one ends the wait with True.
                 If Response.Contains(">") Then
@@ -113,6 +113,8 @@ Partial Public Class frmMainScreen
                     ReDim Data(SerialPort1.ReadBufferSize)
                     Return True
                 End If
+                ' An error reply ends the wait with False.
+                If Response.Contains("ERROR") Then Return False
             Loop
         Loop
 
@@ -126,9 +128,9 @@ Partial Public Class frmMainScreen
         Dim Min As Integer = Date.Now.Minute
         Do Until _ContSMS
             Do Until SerialPort1.BytesToRead = 0
-                SerialPort1.Read(Data, 0, SerialPort1.ReadBufferSize)
+                Dim Count As Integer = SerialPort1.Read(Data, 0, SerialPort1.ReadBufferSize)
 
-                Response = Response & System.Text.Encoding.ASCII.GetString(Data)
+                Response = Response & System.Text.Encoding.ASCII.GetString(Data, 0, Count)
 
                 TestingTextBox.Text &= Response & Date.Now & vbCrLf
 
@@ -251,9 +253,9 @@ Partial Public Class frmMainScreen
         ' live phone.
         Do Until _PortContSMS
             Do Until Port.BytesToRead = 0
-                Port.Read(Data, 0, Port.ReadBufferSize)
+                Dim Count As Integer = Port.Read(Data, 0, Port.ReadBufferSize)
 
-                Response = Response & System.Text.Encoding.ASCII.GetString(Data)
+                Response = Response & System.Text.Encoding.ASCII.GetString(Data, 0, Count)
                 If Response.Contains("+CPIN:") Then
                     _PortContSMS = True
                     Response = String.Empty

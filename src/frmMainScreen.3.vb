@@ -21,8 +21,8 @@ Partial Public Class frmMainScreen
         Finalfilename = Application.StartupPath & "\SentList\" & DateTime.Now.Day & "-" & MonthName(Date.Now.Month) & "-" & DateTime.Now.Year & ".xml"
         Dim NewRow As DataRow
         Dim SentSMSTable As New DataTable("SentSMS")
-        ' The day file is written without a schema, so when it is read back its column types are
-        ' inferred rather than taken from the definitions below.
+        ' The day file is written with its schema, so even a file without rows reads back as a
+        ' table with the columns below.
         If System.IO.File.Exists(Finalfilename) Then
             mySentSMSDS.ReadXml(New IO.StringReader(IO.File.ReadAllText(Finalfilename)))
             SentSMSTable = mySentSMSDS.Tables(0)
@@ -135,7 +135,7 @@ Partial Public Class frmMainScreen
         Me.Cursor = Cursors.Default
         ToolStripStatusLabel1.Text = "Sent Completed"
         ' The whole table is written back, including rows from earlier runs that day.
-        SentSMSTable.WriteXml(Finalfilename)
+        SentSMSTable.WriteXml(Finalfilename, XmlWriteMode.WriteSchema)
         ' The list is rebuilt from the table, so it ends up showing the full day's log. That
         ' replaces the success-only rows added during the loop.
         SentListView.Items.Clear()

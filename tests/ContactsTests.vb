@@ -105,6 +105,9 @@ Public Class ContactsTests
                    Assert.Equal({"Invalid Mobile No"}, Dialogs(AddressOf Main.AutoBroadcastingButton.PerformClick, Broadcast("98765")))
                    Dialogs(AddressOf Main.AutoBroadcastingButton.PerformClick, Broadcast("9876512345"))
                    Assert.Equal({"-|9876512345|", "-|9876512355|", "-|9876512365|"}, Rows)
+                   Main.ToolStripButton9.PerformClick()
+                   Dialogs(AddressOf Main.AutoBroadcastingButton.PerformClick, Broadcast("0987699990"))
+                   Assert.Equal({"-|0987699990|", "-|0987700000|", "-|0987700010|"}, Rows)
                End Sub)
     End Sub
 
@@ -129,10 +132,10 @@ Public Class ContactsTests
     <Fact>
     Public Sub ImportedContactsAreSavedIntoAGroup()
         Forget("Contacts.xml")
-        Dim Save = Function(Group As String) Sub(Form As Form)
+        Dim Save = Function(Group As String, Phone As String) Sub(Form As Form)
                                                  Dim Saving As ImportsSaveForm = Form
                                                  Saving.NameComboBox.Text = "Name"
-                                                 Saving.PhoneNoComboBox.Text = "Phone No"
+                                                 Saving.PhoneNoComboBox.Text = Phone
                                                  Dialogs(AddressOf Saving.NewGroupButton.PerformClick, Sub(Groups As Form)
                                                                                                            CType(Groups, GroupsForm).NameTextBox.Text = Group
                                                                                                            CType(Groups, GroupsForm).SaveButton.PerformClick()
@@ -141,11 +144,12 @@ Public Class ContactsTests
                                                  Saving.SaveButton.PerformClick()
                                              End Sub
         UI.Run(Sub()
-                   TypeContacts("", {"Asha", "9876512345"})
+                   TypeContacts("", {"Asha", "9876512345"}, {"Ravi", "9812300011"})
                    Main.ImportsSaveToolStripButton.Visible = True
-                   Assert.Equal({"Data saved"}, Dialogs(AddressOf Main.ImportsSaveToolStripButton.PerformClick, Save("Imported")))
-                   Dialogs(AddressOf Main.SaveImportContactsToolStripMenuItem.PerformClick, Save("Others"))
+                   Assert.Equal({"Data saved"}, Dialogs(AddressOf Main.ImportsSaveToolStripButton.PerformClick, Save("Imported", "Phone No")))
+                   Dialogs(AddressOf Main.SaveImportContactsToolStripMenuItem.PerformClick, Save("Others", "Phone No"))
+                   Dialogs(AddressOf Main.SaveImportContactsToolStripMenuItem.PerformClick, Save("No phone", ""))
                End Sub)
-        Assert.Equal({"Imported|Asha|9876512345", "Others|Asha|9876512345"}, SavedContacts)
+        Assert.Equal({"Imported|Asha|9876512345", "Imported|Ravi|9812300011", "Others|Asha|9876512345", "Others|Ravi|9812300011", "No phone|Asha|", "No phone|Ravi|"}, SavedContacts)
     End Sub
 End Class

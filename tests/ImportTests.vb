@@ -38,9 +38,13 @@ Public Class ImportTests
                               Choose(Wizard.SheetComboBox, 1)
                               Wizard.NextButton.PerformClick()
                               Assert.Equal("&Finish", Wizard.NextButton.Text)
+                              Wizard.FieldsListView.Items(1).Checked = True
                               Wizard.FieldsListView.Items(1).Selected = True
                               Wizard.DownButton.PerformClick()
+                              Wizard.UpButton.PerformClick()
+                              Wizard.DownButton.PerformClick()
                               Assert.Equal({"Name", "Mobile", "City"}, From Field As ListViewItem In Wizard.FieldsListView.Items Select Field.Text)
+                              Assert.Equal({"City"}, From Field As ListViewItem In Wizard.FieldsListView.CheckedItems Select Field.Text)
                               ChooseFields(Wizard)
                           End Sub)
                    Assert.Equal({"Name", "Mobile", "City"}, From Header As ColumnHeader In Main.ContactsListView.Columns Select Header.Text)
@@ -52,6 +56,25 @@ Public Class ImportTests
                    Main.ContactsComboBox.SelectedIndex = 1
                    Main.ToolStripButton11.PerformClick()
                    Assert.Equal({"9876512345|See you in Pune", "9812300011|See you in Goa"}, From Item As ListViewItem In Main.OutBoxListView.Items Select Item.SubItems(1).Text & "|" & Item.SubItems(2).Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SkippedCellsRepeatedHeadersAndSurplusCellsKeepTheirColumns()
+        Dim FileName As String = Path.GetTempFileName
+        File.WriteAllText(FileName, "<?xml version=""1.0""?><Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet""><Worksheet ss:Name=""People""><Table>" &
+            "<Row><Cell><Data>Name</Data></Cell><Cell><Data>City</Data></Cell><Cell><Data>Mobile</Data></Cell><Cell><Data>Name</Data></Cell></Row>" &
+            "<Row><Cell><Data>Ravi</Data></Cell><Cell ss:Index=""3""><Data>9812300011</Data></Cell><Cell><Data>R</Data></Cell><Cell><Data>Surplus</Data></Cell></Row></Table></Worksheet></Workbook>")
+        UI.Run(Sub()
+                   Import(Sub(Wizard)
+                              Wizard.NextButton.PerformClick()
+                              Wizard.FilePathTextBox.Text = FileName
+                              Wizard.NextButton.PerformClick()
+                              Choose(Wizard.SheetComboBox, 0)
+                              Dim Table As DataTable = Wizard.SheetComboBox.SelectedValue
+                              Assert.Equal({"Name", "City", "Mobile", "Name4"}, From Column As DataColumn In Table.Columns Select Column.ColumnName)
+                              Assert.Equal({"Ravi", "", "9812300011", "R"}, Table.Rows(0).ItemArray)
+                          End Sub)
                End Sub)
     End Sub
 

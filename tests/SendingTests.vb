@@ -100,6 +100,9 @@ Public Class SendingTests
         File.Delete(DayFile)
         Using Phone As New Phone
             UI.Run(Sub()
+                       ' An empty outbox writes a day file without rows, which the next send reads.
+                       Main.ClearOutBoxButton.PerformClick()
+                       SendNow(Phone)
                        FillOutbox("Hi <Name>")
                        ForgetPhones()
                        Main.ListView1.Items(3).Selected = True
