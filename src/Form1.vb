@@ -134,17 +134,17 @@ Public Class Form1
     Private Function GetPDU(ByVal DestNumber As String, ByVal DataCodingScheme As ENUM_TP_DCS, ByVal StatusReport As Boolean, ByVal UserData As String) As String()
         Dim PDU() As String
         SMSObject = New SMS.Encoder.SMS
-        Dim MessageLenght As Integer
+        Dim IsConcatenated As Integer
         Select Case DataCodingScheme
             Case ENUM_TP_DCS.DefaultAlphabet
                 If UserData.Length > 160 Then
                     SMSObject = New SMS.Encoder.ConcatenatedShortMessage
-                    MessageLenght = 1
+                    IsConcatenated = 1
                 End If
             Case ENUM_TP_DCS.UCS2
                 If UserData.Length > 70 Then
                     SMSObject = New SMS.Encoder.ConcatenatedShortMessage
-                    MessageLenght = 1
+                    IsConcatenated = 1
                 End If
         End Select
 
@@ -157,10 +157,10 @@ Public Class Form1
             .TP_User_Data = UserData
 
         End With
-        ' MessageLenght stays 0 unless the text goes over one SMS (160 default-alphabet or 70 UCS2
+        ' IsConcatenated stays 0 unless the text goes over one SMS (160 default-alphabet or 70 UCS2
         ' characters). Then a concatenated message is built, and GetEMSPDUCode returns one PDU per
         ' part.
-        If MessageLenght = 0 Then
+        If IsConcatenated = 0 Then
             ReDim PDU(0)
             PDU(0) = SMSObject.GetSMSPDUCode
         Else

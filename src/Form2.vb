@@ -12,7 +12,7 @@ Public Class Form2
         MyDataAdapter.Fill(MyDataSet)
         DataGridView1.DataSource = MyDataSet.Tables(0)
     End Sub
-    Public Sub Nn()
+    Public Sub SendTestMail()
         Dim msg As New MailMessage("sender@mail.example", "sender@mail.example", "Testing...", "Message Text")
 
         Dim server As New SmtpClient("smtp.gmail.com", 465)
@@ -28,6 +28,6 @@ Public Class Form2
 
     Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Send blocks, so the form appears only after the mail is sent, fails or times out.
-        Call Nn()
+        Call SendTestMail()
     End Sub
 End Class

@@ -49,57 +49,57 @@ Public Class frmContacts
         SheetDataGridView.DataSource = myTable
 
     End Sub
-    Private Sub Items_Up(ByVal ListViewName As ListView)
-        Dim currentIndex As Integer, current As ListViewItem
-        Dim nextitem As ListViewItem
+    Private Sub Items_Up(ByVal View As ListView)
+        Dim currentIndex As Integer, neighbourItem As ListViewItem
+        Dim selectedItem As ListViewItem
 
-        If ListViewName.SelectedItems.Count = 0 Then Exit Sub
-        currentIndex = ListViewName.SelectedItems.Item(0).Index
+        If View.SelectedItems.Count = 0 Then Exit Sub
+        currentIndex = View.SelectedItems.Item(0).Index
         ' A negative index would make the Items lookups below throw, so it stops here.
         If currentIndex < 0 Then Exit Sub
         ' The top item has nothing above it to swap with.
         If currentIndex = 0 Then Exit Sub
         ' get the item above
 
-        current = ListViewName.Items(currentIndex - 1)
-        nextitem = ListViewName.Items(currentIndex)
+        neighbourItem = View.Items(currentIndex - 1)
+        selectedItem = View.Items(currentIndex)
 
         ' Removing the upper item first keeps currentIndex on the selected item. With A,B,C and C
         ' selected (index 2), the steps give A,C, then A,C,C, then A,C, then A,C,B. Clones keep each
         ' item's check mark and subitems.
-        ListViewName.Items.RemoveAt(currentIndex - 1)
+        View.Items.RemoveAt(currentIndex - 1)
 
-        ListViewName.Items.Insert(currentIndex - 1, nextitem.Clone())
-        ListViewName.Items.RemoveAt(currentIndex)
+        View.Items.Insert(currentIndex - 1, selectedItem.Clone())
+        View.Items.RemoveAt(currentIndex)
 
-        ListViewName.Items.Insert(currentIndex, current.Clone())
-        ListViewName.Items(currentIndex - 1).Selected = True
-        ListViewName.Focus()
+        View.Items.Insert(currentIndex, neighbourItem.Clone())
+        View.Items(currentIndex - 1).Selected = True
+        View.Focus()
     End Sub
-    Private Sub Items_Down(ByVal ListViewName As ListView)
-        Dim currentIndex As Integer, current As ListViewItem
-        Dim nextitem As ListViewItem
+    Private Sub Items_Down(ByVal View As ListView)
+        Dim currentIndex As Integer, neighbourItem As ListViewItem
+        Dim selectedItem As ListViewItem
 
-        If ListViewName.SelectedItems.Count = 0 Then Exit Sub
-        currentIndex = ListViewName.SelectedItems.Item(0).Index
+        If View.SelectedItems.Count = 0 Then Exit Sub
+        currentIndex = View.SelectedItems.Item(0).Index
         If currentIndex < 0 Then Exit Sub
         ' The last item has nothing below it to swap with.
-        If currentIndex = ListViewName.Items.Count - 1 Then Exit Sub
+        If currentIndex = View.Items.Count - 1 Then Exit Sub
         ' get the item below
 
-        current = ListViewName.Items(currentIndex + 1)
-        nextitem = ListViewName.Items(currentIndex)
+        neighbourItem = View.Items(currentIndex + 1)
+        selectedItem = View.Items(currentIndex)
 
         ' With A,B,C and A selected (index 0), the steps give A,C, then A,A,C, then A,C, then
         ' B,A,C, and index 1 (A) is reselected.
-        ListViewName.Items.RemoveAt(currentIndex + 1)
+        View.Items.RemoveAt(currentIndex + 1)
 
-        ListViewName.Items.Insert(currentIndex + 1, nextitem.Clone())
-        ListViewName.Items.RemoveAt(currentIndex)
+        View.Items.Insert(currentIndex + 1, selectedItem.Clone())
+        View.Items.RemoveAt(currentIndex)
 
-        ListViewName.Items.Insert(currentIndex, current.Clone())
-        ListViewName.Items(currentIndex + 1).Selected = True
-        ListViewName.Focus()
+        View.Items.Insert(currentIndex, neighbourItem.Clone())
+        View.Items(currentIndex + 1).Selected = True
+        View.Focus()
     End Sub
 
     Private Sub UpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpButton.Click

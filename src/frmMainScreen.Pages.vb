@@ -3,7 +3,7 @@ Partial Public Class frmMainScreen
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendNowToolStripButton.Click
+    Private Sub SendNowToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendNowToolStripButton.Click
         ToolStripStatusLabel1.Text = ""
         ToolStripStatusLabel2.Text = ""
         Application.DoEvents()
@@ -154,7 +154,7 @@ Partial Public Class frmMainScreen
 
     End Sub
 
-    Private Function CommPortCheching(ByVal myPort As String) As String
+    Private Function CommPortChecking(ByVal myPort As String) As String
         Dim Result As String = ""
         Try
             Dim myPortReader As IO.Ports.SerialPort = My.Computer.Ports.OpenSerialPort(myPort, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
@@ -197,11 +197,11 @@ Partial Public Class frmMainScreen
         Return Result
     End Function
 
-    Private Function CommPortChechingNew(ByVal myPort As String) As String
+    Private Function CommPortCheckingNew(ByVal myPort As String) As String
         Try
             Dim myPortReader As IO.Ports.SerialPort = My.Computer.Ports.OpenSerialPort(myPort, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
             myPortReader.WriteLine("AT" & Chr(13) & Chr(10))
-            ' Unlike CommPortCheching, there is no pause between commands, and the result depends
+            ' Unlike CommPortChecking, there is no pause between commands, and the result depends
             ' only on StartPortChecking.
             myPortReader.WriteLine("AT+cpin=?" & Chr(13) & Chr(10))
             _PortContSMS = False
