@@ -159,11 +159,11 @@ Partial Public Class frmMainScreen
         Try
             Dim myPortReader As IO.Ports.SerialPort = My.Computer.Ports.OpenSerialPort(myPort, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
             ' WriteLine also appends SerialPort.NewLine after the explicit CR LF.
-            myPortReader.WriteLine("AT" & Chr(13) & Chr(10))
+            myPortReader.WriteLine("AT" & vbCrLf)
             ' The pauses give the modem time to answer, about three seconds per port, and they
             ' block the form.
             System.Threading.Thread.Sleep(1000)
-            myPortReader.WriteLine("AT+cpin=?" & Chr(13) & Chr(10))
+            myPortReader.WriteLine("AT+cpin=?" & vbCrLf)
             System.Threading.Thread.Sleep(2000)
             ' BytesToRead is an Integer, so any nonzero count counts as true.
             If myPortReader.BytesToRead Then
@@ -200,10 +200,10 @@ Partial Public Class frmMainScreen
     Private Function CommPortCheckingNew(ByVal myPort As String) As String
         Try
             Dim myPortReader As IO.Ports.SerialPort = My.Computer.Ports.OpenSerialPort(myPort, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
-            myPortReader.WriteLine("AT" & Chr(13) & Chr(10))
+            myPortReader.WriteLine("AT" & vbCrLf)
             ' Unlike CommPortChecking, there is no pause between commands, and the result depends
             ' only on StartPortChecking.
-            myPortReader.WriteLine("AT+cpin=?" & Chr(13) & Chr(10))
+            myPortReader.WriteLine("AT+cpin=?" & vbCrLf)
             _PortContSMS = False
             If StartPortChecking(myPortReader) Then
                 Return "Ready"
@@ -345,7 +345,7 @@ Partial Public Class frmMainScreen
 
     Private Sub PhoneNoTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PhoneNoTextBox.KeyPress
         ' Only Backspace is touched here, and other keys pass through unchanged.
-        If e.KeyChar = Chr(8) Then
+        If e.KeyChar = ControlChars.Back Then
             e.Handled = False
         End If
     End Sub

@@ -37,7 +37,7 @@ Public Class Modem
             If Value < 0 Then Exit Do
             If Submit IsNot Nothing Then
                 ' After AT+CMGS the message comes up to Ctrl-Z; Esc drops it.
-                If Value = 26 Then Send(Deliver(Submit, Line.ToString.Trim(ChrW(13), ChrW(10))))
+                If Value = 26 Then Send(Deliver(Submit, Line.ToString.Trim(ControlChars.Cr, ControlChars.Lf)))
                 If Value = 26 OrElse Value = 27 Then
                     Submit = Nothing
                     Line.Clear()
