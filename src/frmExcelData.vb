@@ -14,10 +14,10 @@ Public Class frmExcelData
 
   Private Sub BrowseLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BrowseLinkLabel.LinkClicked
     If OpenFileDialog1.ShowDialog() <> DialogResult.Cancel Then
-      Dim XMLDoc As New Xml.XmlDataDocument
+      Dim XMLDoc As Xml.XmlDataDocument
       Dim TempXMLDoc As New Xml.XmlDataDocument
       Dim Worksheets As Xml.XmlNodeList
-      Dim objExcelTables As New ExcelTables
+      Dim objExcelTables As ExcelTables
 
       m_TablesList = New List(Of ExcelTables)
 
@@ -48,11 +48,11 @@ Public Class frmExcelData
         ' because it sits in an attribute value.
         XMLDoc.LoadXml("<?xml version=""1.0""?><Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:o=""urn:schemas-microsoft-com:office:office"" xmlns:x=""urn:schemas-microsoft-com:office:excel"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:html=""http://www.w3.org/TR/REC-html40""><Worksheet ss:Name=""" & System.Security.SecurityElement.Escape(CStr(objDE.Key)) & """" & ">" & objDE.Value & "</Worksheet></Workbook>")
 
-        Worksheets = XMLDoc.GetElementsByTagName("Row")
+        Dim Rows As Xml.XmlNodeList = XMLDoc.GetElementsByTagName("Row")
 
         iRow = 0
 
-        For Each objRow As Xml.XmlNode In Worksheets
+        For Each objRow As Xml.XmlNode In Rows
           ' Row 0 supplies the column names; a repeated header text gets its column's number, as
           ' Name3.
           If iRow = 0 Then
@@ -131,10 +131,7 @@ Public Class frmExcelData
     End If
 
     ' InputBox returns an empty string on Cancel, which clears any earlier text.
-    Dim objData As String = InputBox("Enter Before Message", "SMS", "")
-    Dim oLVI As ListViewItem = ColumnsListView.SelectedItems(0)
-
-    oLVI.SubItems(1).Text = objData
+    ColumnsListView.SelectedItems(0).SubItems(1).Text = InputBox("Enter Before Message", "SMS", "")
   End Sub
 
   Private Sub AfterMessageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AfterMessageToolStripMenuItem.Click
@@ -144,10 +141,7 @@ Public Class frmExcelData
       Exit Sub
     End If
 
-    Dim objData As String = InputBox("Enter After Message", "SMS", "")
-    Dim oLVI As ListViewItem = ColumnsListView.SelectedItems(0)
-
-    oLVI.SubItems(2).Text = objData
+    ColumnsListView.SelectedItems(0).SubItems(2).Text = InputBox("Enter After Message", "SMS", "")
   End Sub
 
   Private Sub ExcelSheetsComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExcelSheetsComboBox.SelectedIndexChanged

@@ -43,9 +43,7 @@ Partial Public Class frmMainScreen
             Result(0) = SMSObject.GetSMSPDUCode
             Return Result
         Else
-            Dim Result() As String
-            Result = SMSObject.GetEMSPDUCode
-            Return Result
+            Return SMSObject.GetEMSPDUCode
         End If
 
     End Function
@@ -334,8 +332,7 @@ Partial Public Class frmMainScreen
             PanelControlsAdd()
         Else
             ' This inserts the placeholder as "<name>", replacing any selection at the caret.
-            Dim VariableText As String = "<" & sender.text & ">"
-            RichTextBox1.SelectedText = VariableText
+            RichTextBox1.SelectedText = "<" & sender.text & ">"
         End If
     End Sub
 
